@@ -15,7 +15,7 @@ Public Class ABCFun
   ''' </summary>
   Const ButtonWidth As Integer = 13 * 2
   Dim IsLoaded As Boolean = False
-  Dim MediaFolder As String = My.Computer.FileSystem.CurrentDirectory & "\Media" 'where to look for media files
+  Dim MediaFolder As String = My.Computer.FileSystem.CurrentDirectory & Path.DirectorySeparatorChar & "Media" 'where to look for media files
   Dim ImageList As New System.Collections.ObjectModel.Collection(Of String) 'a list of image files
   Dim WaveList As New System.Collections.ObjectModel.Collection(Of String) 'a list of wave files
   Dim LoadMediaFlag As Boolean = False 'Whether media loading is in progress
@@ -118,7 +118,7 @@ Public Class ABCFun
         PictureBox.Image.Dispose()
         PictureBox.Image = Nothing
       End If
-      PictureBox.Image = Image.FromFile(MediaFolder & "\" & ImageFile)
+      PictureBox.Image = Image.FromFile(MediaFolder & Path.DirectorySeparatorChar & ImageFile)
       ' Only images larger than the box in either dimension are scaled down. Smaller ones are
       ' shown centred at their own size.
       If PictureBox.Size.Height < PictureBox.Image.Size.Height Or PictureBox.Size.Width < PictureBox.Image.Size.Width Then
@@ -139,7 +139,7 @@ Public Class ABCFun
 
     Dim SP As New SoundPlayer
     Try
-      SP.SoundLocation = MediaFolder & "\" & WaveFile
+      SP.SoundLocation = MediaFolder & Path.DirectorySeparatorChar & WaveFile
       SP.Play()
     Catch ex As Exception
       MessageBox.Show(ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -162,16 +162,16 @@ Public Class ABCFun
       For Each S In MediaWav
         ' Stored names are relative to MediaFolder, so DisplayMedia can compare their first letter
         ' and rebuild the path.
-        WaveList.Add(S.Replace(MediaFolder & "\", ""))
+        WaveList.Add(S.Replace(MediaFolder & Path.DirectorySeparatorChar, ""))
       Next S
       For Each S In MediaJpeg
-        ImageList.Add(S.Replace(MediaFolder & "\", ""))
+        ImageList.Add(S.Replace(MediaFolder & Path.DirectorySeparatorChar, ""))
       Next S
       For Each S In MediaJpg
-        ImageList.Add(S.Replace(MediaFolder & "\", ""))
+        ImageList.Add(S.Replace(MediaFolder & Path.DirectorySeparatorChar, ""))
       Next S
       For Each S In MediaGif
-        ImageList.Add(S.Replace(MediaFolder & "\", ""))
+        ImageList.Add(S.Replace(MediaFolder & Path.DirectorySeparatorChar, ""))
       Next S
     Catch ex As Exception
       MessageBox.Show("Critical error, cannot proceed. " & ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
