@@ -5,6 +5,14 @@ Public Class AddContentTests
         Return String.Join(" ", Directory.GetFiles(Path.Combine(folder, "Media")).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
     End Function
 
+    ''' <summary>Makes a picture and a sound outside Media and fills the form's paths with them, as Browse does.</summary>
+    Private Shared Sub ChoosePair(ByVal form As AddContent.AddContent, ByVal folder As String)
+        form.txtImagePath.Text = Path.Combine(folder, "p.jpg")
+        form.txtSoundPath.Text = Path.Combine(folder, "s.wav")
+        MakeFile(form.txtImagePath.Text)
+        MakeFile(form.txtSoundPath.Text)
+    End Sub
+
     <Fact>
     Public Sub StartsWithPlayAgainDisabled()
         WorkFolder("apple.gif", "apple.wav")
@@ -54,13 +62,9 @@ Public Class AddContentTests
     <Fact>
     Public Sub ImportCopiesThePairIntoMediaUnderTheTrimmedWord()
         Dim folder As String = WorkFolder("apple.gif", "apple.wav")
-        Dim picture As String = Path.Combine(folder, "p.jpg"), sound As String = Path.Combine(folder, "s.wav")
-        MakeFile(picture)
-        MakeFile(sound)
         Using answers As New Answers({"OK"}), form As New AddContent.AddContent
             form.Show()
-            form.txtImagePath.Text = picture
-            form.txtSoundPath.Text = sound
+            ChoosePair(form, folder)
             form.cmdOK.PerformClick()
             Assert.Contains(": Enter the word/phrase", Assert.Single(answers.Messages))
             Assert.Equal("apple.gif apple.wav", MediaFiles(folder))
@@ -75,15 +79,11 @@ Public Class AddContentTests
     <Fact>
     Public Sub ImportOverAWordReplacesItsFilesOnlyOnYes()
         Dim folder As String = WorkFolder("cat.gif", "cat.wav")
-        Dim picture As String = Path.Combine(folder, "p.jpg"), sound As String = Path.Combine(folder, "s.wav")
-        MakeFile(picture)
-        MakeFile(sound)
         Dim replies() As String = {"No", "OK"}
         Using answers As New Answers(replies), form As New AddContent.AddContent
             form.Show()
             form.txtWord.Text = "cat"
-            form.txtImagePath.Text = picture
-            form.txtSoundPath.Text = sound
+            ChoosePair(form, folder)
             form.cmdOK.PerformClick()
             Assert.Contains(": The files for this word/phrase already exist.", Assert.Single(answers.Messages))
             Assert.Equal("cat.gif cat.wav", MediaFiles(folder))
