@@ -66,8 +66,10 @@ Public Class ABCFunTests
             Assert.Equal(shown.Last(), form.Label1.Text)
             Assert.Empty(answers.Messages)
 
+            ' No picture for the letter: one message, and the last picture stays.
             Raise(form, "OnKeyPress", New KeyPressEventArgs("z"c))
-            Assert.StartsWith("ABC Fun Error: ", answers.Messages.First())
+            Assert.StartsWith("ABC Fun Error: ", Assert.Single(answers.Messages))
+            Assert.NotNull(form.PictureBox.Image)
         End Using
     End Sub
 

@@ -92,6 +92,11 @@ Public Class AddContentTests
             form.cmdOK.PerformClick()
             Assert.EndsWith(": Two media files added: cat.jpg and cat.wav", answers.Messages.Last())
             Assert.Equal("cat.jpg cat.wav", MediaFiles(folder))
+
+            ' A ? in the word matches only itself: cat's files are neither asked about nor deleted.
+            form.txtWord.Text = "c?t"
+            form.cmdOK.PerformClick()
+            Assert.Equal("c?t.jpg c?t.wav cat.jpg cat.wav", MediaFiles(folder))
         End Using
     End Sub
 

@@ -108,6 +108,7 @@ Public Class ABCFun
       Next WF
     Catch ex As Exception
       MessageBox.Show(ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Exit Sub 'No picture for this letter: keep the current one
     End Try
 
     'Display the image
@@ -140,7 +141,7 @@ Public Class ABCFun
     Dim SP As New SoundPlayer
     Try
       SP.SoundLocation = MediaFolder & Path.DirectorySeparatorChar & WaveFile
-      SP.Play()
+      If WaveFile <> "" Then SP.Play()
     Catch ex As Exception
       MessageBox.Show(ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
@@ -237,14 +238,18 @@ Public Class ABCFun
       I = Asc(C.Text) - 64
       C.SetBounds(0, (I - 1) * Margin, Margin, Margin)
       'Set font size
+      Dim OldFont As Font = C.Font
       C.Font = New System.Drawing.Font(C.Font.FontFamily, (Margin / 2) - 1, C.Font.Style, GraphicsUnit.Point)
+      If OldFont IsNot btnA.Font Then OldFont.Dispose() 'btnA's font is the template, still in use
     Next C
     For Each C In PanelRight.Controls
       ' Subtracting 13 more makes "N" the first slot of the right column.
       I = Asc(C.Text) - 64 - 13
       C.SetBounds(0, (I - 1) * Margin, Margin, Margin)
       'Set font size
+      Dim OldFont As Font = C.Font
       C.Font = New System.Drawing.Font(C.Font.FontFamily, (Margin / 2) - 1, C.Font.Style, GraphicsUnit.Point)
+      If OldFont IsNot btnA.Font Then OldFont.Dispose() 'btnA's font is the template, still in use
     Next C
 
   End Sub

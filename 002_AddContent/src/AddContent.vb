@@ -15,7 +15,7 @@ Public Class AddContent
         ByVal sender As System.Object,
         ByVal e As System.EventArgs) Handles cmdOK.Click
 
-        If txtWord.Text = "" Or txtImagePath.Text = "" Or txtSoundPath.Text = "" Then
+        If txtWord.Text.Trim = "" Or txtImagePath.Text = "" Or txtSoundPath.Text = "" Then
             MsgBox("Enter the word/phrase as well as both sound and image files to proceed.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -23,9 +23,9 @@ Public Class AddContent
         Dim blnFileExists As Boolean = False
 
         ' Any file named after the trimmed word, with any extension, counts; for "cat" both
-        ' cat.jpg and cat.wav match.
+        ' cat.jpg and cat.wav match. A ? or * in the word matches only itself, not other names.
         For Each s As String In My.Computer.FileSystem.GetFiles(MediaFolder, FileIO.SearchOption.SearchTopLevelOnly, txtWord.Text.Trim + ".*")
-            blnFileExists = True
+            If Path.GetFileName(s).StartsWith(txtWord.Text.Trim + ".", StringComparison.OrdinalIgnoreCase) Then blnFileExists = True
         Next
 
         If blnFileExists Then
@@ -38,7 +38,8 @@ Public Class AddContent
                 For Each s As String In My.Computer.FileSystem.GetFiles(MediaFolder, FileIO.SearchOption.SearchTopLevelOnly, txtWord.Text.Trim + ".*")
                     ' Old files are removed before copying because CopyFile without overwrite
                     ' throws when the target name exists. Removed files go to the Recycle Bin.
-                    My.Computer.FileSystem.DeleteFile(s, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                    If Path.GetFileName(s).StartsWith(txtWord.Text.Trim + ".", StringComparison.OrdinalIgnoreCase) Then _
+                        My.Computer.FileSystem.DeleteFile(s, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                 Next s
             Catch ex As Exception
                 MsgBox("Error occured while deleting file(s). " + Err.Description, MsgBoxStyle.Critical)
