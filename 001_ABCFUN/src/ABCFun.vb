@@ -10,10 +10,10 @@ Public Class ABCFun
   Dim ActiveCounter As Integer = 0
   Const PayPalURL As String = "http://www.letters-shop.example/Home/Buy" 'PayPal URL
   ''' <summary>
-  ''' 26 serves as the number of letter buttons, and ButtonWidth / 2 = 13 is the number per column
-  ''' in FormLayout.
+  ''' The number of letter buttons, A to Z. FormLayout puts ButtonCount / 2 = 13 in each
+  ''' column.
   ''' </summary>
-  Const ButtonWidth As Integer = 13 * 2
+  Const ButtonCount As Integer = 13 * 2
   Dim IsLoaded As Boolean = False
   Dim MediaFolder As String = My.Computer.FileSystem.CurrentDirectory & Path.DirectorySeparatorChar & "Media" 'where to look for media files
   Dim ImageList As New System.Collections.ObjectModel.Collection(Of String) 'a list of image files
@@ -217,9 +217,9 @@ Public Class ABCFun
     Dim BoxWidth As Integer = CInt(ClientSize.Width * 0.8) - 10
     Dim Margin As Integer = CInt((ClientSize.Width - BoxWidth) / 2) - 1
     'Check that window is not too wide
-    If Margin > CInt(ClientSize.Height / (ButtonWidth / 2)) Then
+    If Margin > CInt(ClientSize.Height / (ButtonCount / 2)) Then
       'This screen is too wide compared to its height... reduce its width
-      Margin = CInt(ClientSize.Height / (ButtonWidth / 2)) - 1
+      Margin = CInt(ClientSize.Height / (ButtonCount / 2)) - 1
       BoxWidth = ClientSize.Width - (Margin * 2) - 10
     End If
 
@@ -270,7 +270,7 @@ Public Class ABCFun
   End Sub
 
   Private Sub CreateButtons()
-    For I As Integer = 1 To ButtonWidth
+    For I As Integer = 1 To ButtonCount
       'Create a button for this control
       Button1 = New Button
       ' The hidden btnA serves only as a style template.
