@@ -81,18 +81,18 @@ Public Class ABCFun
         End If
       Next F
     Catch ex As Exception
-      MessageBox.Show(ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      MessageBox.Show(ex.Message, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
     'Select a file at random from among the valid ones
     Randomize()
     Try
-      ImageFile = FileList(Int(FileList.Count * Rnd())).ToString
+      ImageFile = FileList(Int(FileList.Count * Rnd()))
       'Do not allow repeat images (unless only one image available)
       If FileList.Count > 1 Then
         'More than one image is available
         Do While ImageFile = LastImage
-          ImageFile = FileList(Int(FileList.Count * Rnd())).ToString
+          ImageFile = FileList(Int(FileList.Count * Rnd()))
         Loop
       End If
       LastImage = ImageFile
@@ -107,7 +107,7 @@ Public Class ABCFun
         End If
       Next WF
     Catch ex As Exception
-      MessageBox.Show(ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      MessageBox.Show(ex.Message, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub 'No picture for this letter: keep the current one
     End Try
 
@@ -130,7 +130,7 @@ Public Class ABCFun
       ' "apple.gif" is shown as "APPLE".
       Label1.Text = ImageFile.Substring(0, ImageFile.LastIndexOf(".")).ToUpper
     Catch ex As Exception
-      MessageBox.Show(ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      MessageBox.Show(ex.Message, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
     ' Lets the new picture paint before the sound starts. LoadMediaFlag keeps keys or clicks
     ' handled here from re-entering DisplayMedia.
@@ -143,7 +143,7 @@ Public Class ABCFun
       SP.SoundLocation = MediaFolder & Path.DirectorySeparatorChar & WaveFile
       If WaveFile <> "" Then SP.Play()
     Catch ex As Exception
-      MessageBox.Show(ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      MessageBox.Show(ex.Message, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
   End Sub
@@ -175,7 +175,7 @@ Public Class ABCFun
         ImageList.Add(S.Replace(MediaFolder & Path.DirectorySeparatorChar, ""))
       Next S
     Catch ex As Exception
-      MessageBox.Show("Critical error, cannot proceed. " & ex.Message.ToString, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      MessageBox.Show("Critical error, cannot proceed. " & ex.Message, "ABC Fun Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Application.Exit()
     End Try
 
@@ -281,7 +281,7 @@ Public Class ABCFun
       Button1.Visible = True
       Button1.FlatAppearance.BorderSize = 0
       ' Chr(64 + I) gives "A" through "Z". Odd letters are Crimson and even ones CornflowerBlue.
-      Button1.Text = Chr(64 + I).ToString
+      Button1.Text = Chr(64 + I)
       Button1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Gold
       Button1.FlatAppearance.MouseOverBackColor = System.Drawing.Color.White
       If I Mod 2 = 0 Then
@@ -303,7 +303,7 @@ Public Class ABCFun
     If LoadMediaFlag = True Then Exit Sub
 
     LoadMediaFlag = True
-    DisplayMedia(sender.Text.ToString.ToLower)
+    DisplayMedia(sender.Text.ToLower)
     LoadMediaFlag = False
 
   End Sub
